@@ -49,4 +49,13 @@ Namespace My
             End Get
         End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module MySettingsProperty
+        Friend ReadOnly Property Settings() As Global.Towers_of_Hanoi.My.MySettings
+            Get
+                Return Global.Towers_of_Hanoi.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
