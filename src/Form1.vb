@@ -8,7 +8,7 @@ Public Class Form1
     ''' from 1 at the base, and onPole(p) is that pole's disk count. poleTop(p) is the top disk's
     ''' index, or 8 for an empty pole.
     ''' </summary>
-    Dim position(7), onPole(2), poleTop(2), pole(2, 7) As Integer
+    Dim position(7), onPole(2), poleTop(2), pole(2, 8) As Integer
     Dim gameOn As Boolean
     Dim activeDisk, fromPole As Integer
     Dim activeLocation As Point
@@ -65,6 +65,7 @@ Public Class Form1
         gameOn = True
         startTime = Now()
         numberOfMoves.Text = 0
+        Undo.Enabled = False
     End Sub
     Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         activeDisk = -1 'Code aborts this way many times
