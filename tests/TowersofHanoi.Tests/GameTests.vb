@@ -1,5 +1,3 @@
-Imports Towers_of_Hanoi
-
 ' Form1 as the program shows it; the mouse reaches it through its own MouseDown, MouseMove and
 ' MouseUp events, as the shape container hands them on. Tops: a disk at height k on a tower
 ' has Top 237 - 20 * k, and a lifted disk has Top 22.
@@ -37,7 +35,7 @@ Public Class GameTests
 
         ' The tower each of the first n disks stands on, checking that every stack is legal.
         Public Function Towers(n As Integer) As Integer()
-            Dim where(n - 1) As Integer
+            Dim where = Enumerable.Repeat(-1, n).ToArray()
             For Each tower In {0, 1, 2}
                 Dim height = 0
                 For disk = n - 1 To 0 Step -1
