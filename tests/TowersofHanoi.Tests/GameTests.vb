@@ -33,7 +33,8 @@ Public Class GameTests
             End Get
         End Property
 
-        ' The tower each of the first n disks stands on, checking that every stack is legal.
+        ' The tower each of the first n disks stands on, checking that each stands on one and every
+        ' stack is legal.
         Public Function Towers(n As Integer) As Integer()
             Dim where = Enumerable.Repeat(-1, n).ToArray()
             For Each tower In {0, 1, 2}
@@ -46,6 +47,7 @@ Public Class GameTests
                     End If
                 Next
             Next
+            Assert.DoesNotContain(-1, where)
             Return where
         End Function
 
