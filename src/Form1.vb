@@ -35,6 +35,7 @@ Public Class Form1
         ' ValueChanged can fire while the designer sets Value, which is before inita fills
         ' disks().
         If initialized Then
+            inita()
             For a = 0 To 7
                 disks(a).Visible = NumberOfDisks.Value > a
                 If disks(a).Visible Then

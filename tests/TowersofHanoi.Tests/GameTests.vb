@@ -85,6 +85,13 @@ Public Class GameTests
             f.NumberOfDisks.Value = 3
             Assert.Equal({2, 2, 2}, f.Towers(3))
             Assert.Equal({True, True, True, False, False, False, False, False}, f.Disks.Select(Function(d) d.Visible))
+
+            Dim where = f.StartApart()
+            f.Drag(where(1), where(2))
+            f.NumberOfDisks.Value = 2
+            Assert.False(f.Undo.Enabled)
+            f.Press(TowerX(2))
+            Assert.Equal({2, 2}, f.Towers(2))
         End Using
     End Sub
 
