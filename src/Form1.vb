@@ -31,7 +31,7 @@ Public Class Form1
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         inita()
     End Sub
-    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumberOfDisks.ValueChanged
+    Private Sub NumberOfDisks_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumberOfDisks.ValueChanged
         ' ValueChanged can fire while the designer sets Value, which is before inita fills
         ' disks().
         If initialized Then
@@ -46,7 +46,7 @@ Public Class Form1
             Next
         End If
     End Sub
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Start.Click
+    Private Sub Start_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Start.Click
         onPole(0) = 0 : onPole(1) = 0 : onPole(2) = 0
         poleTop(0) = -1 : poleTop(1) = -1 : poleTop(2) = -1
         ' Placing the largest disks first keeps every random stack in legal order. Each pole's
@@ -224,7 +224,7 @@ Public Class Form1
         End If
         disks(poleTop(lastmove(0))).Location = New Point(poles(lastmove(0)) - disks(poleTop(lastmove(0))).Width / 2, CType(orig - 20 * onPole(lastmove(0)), Integer))
     End Sub
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Shell("explorer.exe http://www.tower-site.example", vbMinimizedFocus)
     End Sub
 End Class
