@@ -14,7 +14,7 @@ Public Class Form1
     Dim activeLocation As Point
     Dim startTime As DateTime
     Dim lastmove(1), poles(2), orig As Integer
-    Private Sub inita() 'this may be called many times at the beginning of a new game
+    Private Sub InitializeGame() 'this may be called many times at the beginning of a new game
         ' With Base.Top = 238, orig is 237, so a disk at height 1 has Top 217.
         orig = Base.Top - 1
         poles(0) = Tower0.X1 : poles(1) = Tower1.X1 : poles(2) = Tower2.X1
@@ -29,13 +29,13 @@ Public Class Form1
         gameOn = False
     End Sub
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        inita()
+        InitializeGame()
     End Sub
     Private Sub NumberOfDisks_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumberOfDisks.ValueChanged
-        ' ValueChanged can fire while the designer sets Value, which is before inita fills
+        ' ValueChanged can fire while the designer sets Value, which is before InitializeGame fills
         ' disks().
         If initialized Then
-            inita()
+            InitializeGame()
             For a = 0 To 7
                 disks(a).Visible = NumberOfDisks.Value > a
                 If disks(a).Visible Then
@@ -179,7 +179,7 @@ Public Class Form1
                 If onPole(2) = NumberOfDisks.Value Then
                     Dim Difference As TimeSpan = Now - startTime
                     MsgBox("You solved the puzzle in " & numberOfMoves.Text & " turns, Elapsed time " & Difference.ToString, MsgBoxStyle.OkOnly, "C O N G R A T U L A T I O N S")
-                    inita()
+                    InitializeGame()
                 End If
             Else
                 If t1Una.Visible Or fromPole = 1 Then
