@@ -143,7 +143,7 @@ Public Class Form1
                     ' The count goes up before pole(0, onPole(0)) is written, so the disk lands in
                     ' the new top slot.
                     onPole(0) += 1
-                    disks(ad).Location = New Point(poles(0) - disks(ad).Width / 2, CType(orig - 20 * onPole(0), Integer))
+                    disks(ad).Location = New Point(poles(0) - disks(ad).Width / 2, orig - 20 * onPole(0))
                     poleTop(0) = ad
                     onPole(fromPole) -= 1
                     pole(0, onPole(0)) = ad
@@ -163,7 +163,7 @@ Public Class Form1
                     disks(ad).Location = activeLocation
                 Else
                     onPole(2) += 1
-                    disks(ad).Location = New Point(poles(2) - disks(ad).Width / 2, CType(orig - 20 * onPole(2), Integer))
+                    disks(ad).Location = New Point(poles(2) - disks(ad).Width / 2, orig - 20 * onPole(2))
                     poleTop(2) = ad
                     pole(2, onPole(2)) = ad
                     onPole(fromPole) -= 1
@@ -186,7 +186,7 @@ Public Class Form1
                     disks(ad).Location = activeLocation
                 Else
                     onPole(1) += 1
-                    disks(ad).Location = New Point(poles(1) - disks(ad).Width / 2, CType(orig - 20 * onPole(1), Integer))
+                    disks(ad).Location = New Point(poles(1) - disks(ad).Width / 2, orig - 20 * onPole(1))
                     pole(1, onPole(1)) = ad
                     poleTop(1) = ad
                     onPole(fromPole) -= 1
@@ -222,7 +222,7 @@ Public Class Form1
         Else
             poleTop(lastmove(1)) = pole(lastmove(1), onPole(lastmove(1)))
         End If
-        disks(poleTop(lastmove(0))).Location = New Point(poles(lastmove(0)) - disks(poleTop(lastmove(0))).Width / 2, CType(orig - 20 * onPole(lastmove(0)), Integer))
+        disks(poleTop(lastmove(0))).Location = New Point(poles(lastmove(0)) - disks(poleTop(lastmove(0))).Width / 2, orig - 20 * onPole(lastmove(0)))
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Shell("explorer.exe http://www.tower-site.example", vbMinimizedFocus)
